@@ -61,7 +61,7 @@ Public Class FrmPreset
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim frm As FrmSelNbr = New FrmSelNbr(UImgr)
-        If frm.ShowDialog() Then
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DisplayData()
             Dim awardIndex As String = CStr(frm.awardIndex)
             lvCusor = findIndex(awardIndex, frm.selNbr)

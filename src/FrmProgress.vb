@@ -28,7 +28,7 @@ Public Class FrmProgress
         For i = 0 To filenames.Length - 1 Step 1
             If filenames(i).EndsWith(".jpg") Or filenames(i).EndsWith(".png") Then
                 photoList.Add(Image.FromFile(filenames(i)))
-                k = filenames(i).LastIndexOf("\")
+                k = filenames(i).LastIndexOfAny(New Char() {"\"c, "/"c})
                 ' The file name with its extension is the participant number, e.g. "C:\p\1001.jpg"
                 ' gives "1001.jpg".
                 UImgr.audiencenumber.Add(filenames(i).Substring(k + 1))

@@ -82,6 +82,8 @@ Public Class FrmScreen
                     Dim suppAward As Award = CType(UIMgr.awards.awset.Item(frmSupp.awardindex), Award)
                     Dim newAward As Award = CType(suppAward.Clone, Award)
                     newAward.awardname.title = "补抽" + newAward.awardname.title
+                    newAward.supplement = True
+                    newAward.drawresult = Nothing
                     newAward.total = frmSupp.awardcount
                     newAward.countleft = newAward.total
                     UIMgr.awards.awset.Add(newAward)
@@ -160,6 +162,37 @@ Public Class FrmScreen
         e.Graphics.DrawString(UIMgr.welcomemaintitle.title, UIMgr.welcomemaintitle.titlefont, brush, UIMgr.welcomemaintitle.drawarea.Location)
         brush = New System.Drawing.SolidBrush(UIMgr.welcomesecondtitle.titlecolor)
         e.Graphics.DrawString(UIMgr.welcomesecondtitle.title, UIMgr.welcomesecondtitle.titlefont, brush, UIMgr.welcomesecondtitle.drawarea.Location)
+    End Sub
+    ''' <summary>
+    ''' Titles at the top as on the result screen, the current award below them, the prompt at the
+    ''' bottom at the X that tmrHScroll moves it to, and the draw area between award and prompt.
+    ''' </summary>
+    Private Sub pixDrawBG_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pixDrawBG.Paint
+        Dim brush As System.Drawing.Brush = New System.Drawing.SolidBrush(UIMgr.drawmaintitle.titlecolor)
+        UIMgr.drawmaintitle.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawmaintitle.title, UIMgr.drawmaintitle.titlefont).ToSize
+        UIMgr.drawmaintitle.drawarea.Location = New Point((Me.Width - UIMgr.drawmaintitle.drawarea.Width) / 2, 30)
+        e.Graphics.DrawString(UIMgr.drawmaintitle.title, UIMgr.drawmaintitle.titlefont, brush, UIMgr.drawmaintitle.drawarea.Location)
+        brush = New System.Drawing.SolidBrush(UIMgr.drawsecondtitle.titlecolor)
+        UIMgr.drawsecondtitle.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawsecondtitle.title, UIMgr.drawsecondtitle.titlefont).ToSize
+        UIMgr.drawsecondtitle.drawarea.Location = New Point((Me.Width - UIMgr.drawsecondtitle.drawarea.Width) / 2, UIMgr.drawmaintitle.drawarea.Bottom)
+        e.Graphics.DrawString(UIMgr.drawsecondtitle.title, UIMgr.drawsecondtitle.titlefont, brush, UIMgr.drawsecondtitle.drawarea.Location)
+        Dim top As Integer = UIMgr.drawsecondtitle.drawarea.Bottom
+        If UIMgr.drawcursor >= 0 Then
+            Dim sel As LabelSetting = CType(UIMgr.awards.awset.Item(UIMgr.drawcursor), Award).awardname
+            brush = New System.Drawing.SolidBrush(sel.titlecolor)
+            sel.drawarea.Size = e.Graphics.MeasureString(sel.title, sel.titlefont).ToSize
+            sel.drawarea.Location = New Point((Me.Width - sel.drawarea.Width) / 2, top)
+            e.Graphics.DrawString(sel.title, sel.titlefont, brush, sel.drawarea.Location)
+            top = sel.drawarea.Bottom
+        End If
+        brush = New System.Drawing.SolidBrush(UIMgr.drawprompt.titlecolor)
+        UIMgr.drawprompt.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont).ToSize
+        UIMgr.drawprompt.drawarea.Y = Me.Height - UIMgr.drawprompt.drawarea.Height
+        e.Graphics.DrawString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont, brush, UIMgr.drawprompt.drawarea.Location)
+        drawArea.area = New Rectangle(Me.Width / 5, top, Me.Width * 3 / 5, UIMgr.drawprompt.drawarea.Top - top)
+        If drawArea.img IsNot Nothing Then
+            e.Graphics.DrawImage(drawArea.img, drawArea.area)
+        End If
     End Sub
     ''' <summary>
     ''' Walks back from the last award to the first one with prizes left, so awards appended later
