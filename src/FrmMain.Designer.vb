@@ -146,14 +146,14 @@ Partial Class FrmMain
         '
         Me.txtPhotoFolder.Location = New System.Drawing.Point(260, 64)
         Me.txtPhotoFolder.Name = "txtPhotoFolder"
-        Me.txtPhotoFolder.Size = New System.Drawing.Size(170, 23)
+        Me.txtPhotoFolder.Size = New System.Drawing.Size(165, 23)
         Me.txtPhotoFolder.TabIndex = 3
         '
         'btnPhotoFolder
         '
-        Me.btnPhotoFolder.Location = New System.Drawing.Point(435, 63)
+        Me.btnPhotoFolder.Location = New System.Drawing.Point(430, 60)
         Me.btnPhotoFolder.Name = "btnPhotoFolder"
-        Me.btnPhotoFolder.Size = New System.Drawing.Size(35, 25)
+        Me.btnPhotoFolder.Size = New System.Drawing.Size(40, 30)
         Me.btnPhotoFolder.TabIndex = 4
         Me.btnPhotoFolder.Text = "..."
         Me.btnPhotoFolder.UseVisualStyleBackColor = True
@@ -337,7 +337,7 @@ Partial Class FrmMain
         Me.lbTexts.Items.AddRange(New Object() {"欢迎界面主标题", "欢迎界面副标题", "抽奖界面主标题", "抽奖界面副标题", "抽奖提示", "中奖界面主标题", "中奖界面副标题", "号码", "奖项名称"})
         Me.lbTexts.Location = New System.Drawing.Point(20, 12)
         Me.lbTexts.Name = "lbTexts"
-        Me.lbTexts.Size = New System.Drawing.Size(150, 150)
+        Me.lbTexts.Size = New System.Drawing.Size(150, 160)
         Me.lbTexts.TabIndex = 0
         '
         'Label7
@@ -367,15 +367,15 @@ Partial Class FrmMain
         '
         Me.lbFiles.IntegralHeight = False
         Me.lbFiles.Items.AddRange(New Object() {"欢迎界面背景", "抽奖界面背景", "中奖界面背景", "欢迎界面音乐", "抽奖起始音乐", "抽奖滚动音乐", "中奖音乐", "中奖界面音乐"})
-        Me.lbFiles.Location = New System.Drawing.Point(20, 172)
+        Me.lbFiles.Location = New System.Drawing.Point(20, 180)
         Me.lbFiles.Name = "lbFiles"
-        Me.lbFiles.Size = New System.Drawing.Size(150, 135)
+        Me.lbFiles.Size = New System.Drawing.Size(150, 130)
         Me.lbFiles.TabIndex = 3
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(190, 172)
+        Me.Label8.Location = New System.Drawing.Point(190, 168)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "文件："
         '
@@ -383,14 +383,14 @@ Partial Class FrmMain
         '
         Me.txtFile.Location = New System.Drawing.Point(190, 194)
         Me.txtFile.Name = "txtFile"
-        Me.txtFile.Size = New System.Drawing.Size(240, 23)
+        Me.txtFile.Size = New System.Drawing.Size(235, 23)
         Me.txtFile.TabIndex = 4
         '
         'btnFile
         '
-        Me.btnFile.Location = New System.Drawing.Point(435, 193)
+        Me.btnFile.Location = New System.Drawing.Point(430, 190)
         Me.btnFile.Name = "btnFile"
-        Me.btnFile.Size = New System.Drawing.Size(35, 25)
+        Me.btnFile.Size = New System.Drawing.Size(40, 30)
         Me.btnFile.TabIndex = 5
         Me.btnFile.Text = "..."
         Me.btnFile.UseVisualStyleBackColor = True

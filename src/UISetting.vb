@@ -210,6 +210,7 @@
             If Not temp.drawresult Is Nothing Then
                 temp.drawresult.Clear()
             End If
+            temp.countleft = temp.total
 
             If Not System.IO.File.Exists(temp.awardgiftpix) Then
                 temp.awardgiftpix = ""

@@ -51,19 +51,24 @@ Public Class EntryTests
     Public Sub RedrawClearsResultsAndSkipsTheCover()
         Dim entry As New FrmEntry
         entry.UIMgr = Settings(40, {2, 2})
-        CType(entry.UIMgr.awards.awset(0), Award).drawresult = New ArrayList From {1, 2}
+        Dim award As Award = entry.UIMgr.awards.awset(0)
+        award.drawresult = New ArrayList From {1, 2}
+        award.countleft = 0
         entry.Show()
         entry.btnRedraw.Enabled = True
         Dim cover As Boolean = True
         Dim results As Integer = -1
+        Dim left As Integer = -1
         Dim texts = Answering(Sub() entry.btnRedraw.PerformClick(),
                               Sub(f)
                                   cover = CType(f, FrmScreen).PanelWelcome.Visible
-                                  results = CType(entry.UIMgr.awards.awset(0), Award).drawresult.Count
+                                  results = award.drawresult.Count
+                                  left = award.countleft
                                   f.Close()
                               End Sub)
         Assert.False(cover)
         Assert.Equal(0, results)
+        Assert.Equal(2, left)
         Assert.Single(texts)
         Assert.Contains("试用版", texts(0))
     End Sub
