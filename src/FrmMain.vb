@@ -145,7 +145,7 @@ Public Class FrmMain
     End Sub
 
     Private Function loadBG(ByVal path As String) As Image
-        If path <> "" And IO.File.Exists(path) Then
+        If IO.File.Exists(path) Then
             Return Image.FromFile(path)
         End If
         Return Nothing
