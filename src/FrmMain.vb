@@ -162,8 +162,8 @@ Public Class FrmMain
             Next
         End If
         UIMgr.repeat = chkRepeat.Checked
-        UIMgr.hideStart = nudHideStart.Value
-        UIMgr.hideEnd = nudHideEnd.Value
+        UIMgr.hideStart = Math.Min(Math.Max(Val(nudHideStart.Text), nudHideStart.Minimum), nudHideStart.Maximum)
+        UIMgr.hideEnd = Math.Min(Math.Max(Val(nudHideEnd.Text), nudHideEnd.Minimum), nudHideEnd.Maximum)
 
         ' 保留原有的奖项对象，其内定名单随之保留
         Dim awset As New ArrayList

@@ -553,7 +553,7 @@ Public Class FrmScreen
         sourceRec.Y -= resultArea.area.Y
         sourceRec.X = 0
 
-        e.Graphics.DrawImage(resultArea.img, resultPic, sourceRec, GraphicsUnit.Pixel)
+        If Not resultArea.img Is Nothing Then e.Graphics.DrawImage(resultArea.img, resultPic, sourceRec, GraphicsUnit.Pixel)
         ' Once the list has scrolled fully above the subtitle it restarts from the bottom, so it
         ' loops.
         If resultArea.area.Bottom < UIMgr.resultsecondtitle.drawarea.Bottom Then

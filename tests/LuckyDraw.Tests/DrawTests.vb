@@ -64,14 +64,22 @@ Public Class DrawTests
     End Sub
 
     <Fact>
-    Public Sub PhotoResultsListEveryAwardAndEscCloses()
+    Public Sub ResultsBeforeAnyWinnerShowOnlyTitlesThenListEveryAwardAndEscCloses()
         Dim ui = Settings(0, {1, 1}, {2, 2})
         ui.drawmode = True
         Dim photos As New ArrayList From {New Bitmap(40, 60), New Bitmap(60, 40), New Bitmap(50, 50)}
         Dim screen As New Screen(ui, photos)
-        screen.Press(Keys.F8)
+        screen.Press(Keys.Enter, Keys.F8)
+        Dim thrown As Exception = Nothing
+        Dim record As Threading.ThreadExceptionEventHandler = Sub(sender, e) thrown = e.Exception
+        AddHandler Application.ThreadException, record
+        screen.pixResultBG.Refresh()
+        RemoveHandler Application.ThreadException, record
+        Assert.Null(thrown)
         Assert.False(screen.tmrShowresult.Enabled)
-        screen.Press(Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.F8)
+        screen.Press(Keys.Enter)
+        Assert.True(screen.panelDraw.Visible)
+        screen.Press(Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.Enter, Keys.F8)
         Assert.Equal(3, ui.awards.awset.Cast(Of Award).SelectMany(Function(a) a.drawresult.Cast(Of Integer)).Distinct().Count())
         Assert.True(screen.panelResult.Visible)
         Assert.True(screen.tmrShowresult.Enabled)

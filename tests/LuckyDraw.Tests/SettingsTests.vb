@@ -8,7 +8,8 @@ Public Class SettingsTests
         fm.Show()
         fm.txtNumbers.Text = "1001" & vbCrLf & vbCrLf & "1002" & vbCrLf & "1003"
         fm.chkRepeat.Checked = True
-        fm.nudHideEnd.Value = 3
+        fm.nudHideStart.Text = "1"
+        fm.nudHideEnd.Text = "3"
         fm.tabMain.SelectedTab = fm.tpAwards
         fm.txtAwardName.Text = "一等奖"
         fm.txtAwardTotal.Text = "2"
@@ -26,7 +27,7 @@ Public Class SettingsTests
         Dim loaded As New UISetting
         Assert.Equal({"1001", "1002", "1003"}, loaded.audiencenumber.Cast(Of String))
         Assert.True(loaded.repeat)
-        Assert.Equal(3, loaded.hideEnd)
+        Assert.Equal({1, 3}, {loaded.hideStart, loaded.hideEnd})
         Assert.Equal("年会抽奖", loaded.drawmaintitle.title)
         Dim second As Award = loaded.awards.awset(1)
         Assert.Equal({"二等奖", "5", "1", "5"}, {second.awardname.title, CStr(second.total), CStr(second.eachcount), CStr(second.countleft)})
