@@ -168,24 +168,11 @@ Public Class FrmScreen
     ''' bottom at the X that tmrHScroll moves it to, and the draw area between award and prompt.
     ''' </summary>
     Private Sub pixDrawBG_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pixDrawBG.Paint
-        Dim brush As System.Drawing.Brush = New System.Drawing.SolidBrush(UIMgr.drawmaintitle.titlecolor)
-        UIMgr.drawmaintitle.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawmaintitle.title, UIMgr.drawmaintitle.titlefont).ToSize
-        UIMgr.drawmaintitle.drawarea.Location = New Point((Me.Width - UIMgr.drawmaintitle.drawarea.Width) / 2, 30)
-        e.Graphics.DrawString(UIMgr.drawmaintitle.title, UIMgr.drawmaintitle.titlefont, brush, UIMgr.drawmaintitle.drawarea.Location)
-        brush = New System.Drawing.SolidBrush(UIMgr.drawsecondtitle.titlecolor)
-        UIMgr.drawsecondtitle.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawsecondtitle.title, UIMgr.drawsecondtitle.titlefont).ToSize
-        UIMgr.drawsecondtitle.drawarea.Location = New Point((Me.Width - UIMgr.drawsecondtitle.drawarea.Width) / 2, UIMgr.drawmaintitle.drawarea.Bottom)
-        e.Graphics.DrawString(UIMgr.drawsecondtitle.title, UIMgr.drawsecondtitle.titlefont, brush, UIMgr.drawsecondtitle.drawarea.Location)
-        Dim top As Integer = UIMgr.drawsecondtitle.drawarea.Bottom
+        Dim top As Integer = drawCentred(e.Graphics, UIMgr.drawsecondtitle, drawCentred(e.Graphics, UIMgr.drawmaintitle, 30))
         If UIMgr.drawcursor >= 0 Then
-            Dim sel As LabelSetting = CType(UIMgr.awards.awset.Item(UIMgr.drawcursor), Award).awardname
-            brush = New System.Drawing.SolidBrush(sel.titlecolor)
-            sel.drawarea.Size = e.Graphics.MeasureString(sel.title, sel.titlefont).ToSize
-            sel.drawarea.Location = New Point((Me.Width - sel.drawarea.Width) / 2, top)
-            e.Graphics.DrawString(sel.title, sel.titlefont, brush, sel.drawarea.Location)
-            top = sel.drawarea.Bottom
+            top = drawCentred(e.Graphics, CType(UIMgr.awards.awset.Item(UIMgr.drawcursor), Award).awardname, top)
         End If
-        brush = New System.Drawing.SolidBrush(UIMgr.drawprompt.titlecolor)
+        Dim brush As System.Drawing.Brush = New System.Drawing.SolidBrush(UIMgr.drawprompt.titlecolor)
         UIMgr.drawprompt.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont).ToSize
         UIMgr.drawprompt.drawarea.Y = Me.Height - UIMgr.drawprompt.drawarea.Height
         e.Graphics.DrawString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont, brush, UIMgr.drawprompt.drawarea.Location)
@@ -194,6 +181,13 @@ Public Class FrmScreen
             e.Graphics.DrawImage(drawArea.img, drawArea.area)
         End If
     End Sub
+    ''' <summary>Draws t centred across the form with its top at y, and returns its bottom.</summary>
+    Private Function drawCentred(ByVal g As Graphics, ByVal t As LabelSetting, ByVal y As Integer) As Integer
+        t.drawarea.Size = g.MeasureString(t.title, t.titlefont).ToSize
+        t.drawarea.Location = New Point((Me.Width - t.drawarea.Width) / 2, y)
+        g.DrawString(t.title, t.titlefont, New System.Drawing.SolidBrush(t.titlecolor), t.drawarea.Location)
+        Return t.drawarea.Bottom
+    End Function
     ''' <summary>
     ''' Walks back from the last award to the first one with prizes left, so awards appended later
     ''' (F4 extra draws) are drawn first. Index 0 is never tested: if nothing later has prizes left,
