@@ -60,6 +60,12 @@ Public Class FrmProgress
 
     Private Sub bwImportphoto_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwImportphoto.RunWorkerCompleted
         pbImportPhoto.Value = 100
+        ' When the folder or a photo cannot be read, nothing is kept, so no draw runs on part of a list.
+        If e.Error IsNot Nothing Then
+            photoList.Clear()
+            UImgr.audiencenumber.Clear()
+            MsgBox("照片导入失败：" + e.Error.Message, MsgBoxStyle.Critical, Me.Text)
+        End If
         Me.Close()
     End Sub
 End Class

@@ -79,7 +79,7 @@ Public Class FrmSelNbr
 #End Region
 
     Private Sub cbAward_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAward.SelectedIndexChanged
-        Me.awardIndex = Me.cbAward.SelectedIndex
+        Me.awardIndex = CType(Me.cbAward.SelectedItem, KeyValuePair(Of Integer, String)).Key
     End Sub
 
     Private Sub FrmSelNbr_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -33,12 +33,12 @@ Public Class FrmSupplement
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        If IsNumeric(Me.txtCount.Text) = False Then
+        Dim count As Integer
+        If Integer.TryParse(Me.txtCount.Text, count) = False OrElse count <= 0 Then
             MsgBox("只能输入正整数！", MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End If
         Me.awardindex = CInt(Me.cbAward.SelectedValue)
-        ' IsNumeric also accepts decimals. CInt rounds halves to even, so 2.5 gives 2.
         Me.awardcount = CInt(Me.txtCount.Text)
         ' The dialog closes, and the caller reads awardindex and awardcount.
         Me.DialogResult = Windows.Forms.DialogResult.OK

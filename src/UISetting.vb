@@ -84,20 +84,20 @@
         Dim temp As New UISetting
         temp = Me.MemberwiseClone()
         temp.welcomebg = Me.welcomebg
-        temp.BGwelcome = CType(Me.BGwelcome.Clone, Image)
+        If Me.BGwelcome IsNot Nothing Then temp.BGwelcome = CType(Me.BGwelcome.Clone, Image)
         temp.welcomemaintitle = CType(Me.welcomemaintitle.Clone, LabelSetting)
         temp.welcomesecondtitle = CType(Me.welcomesecondtitle.Clone, LabelSetting)
-        temp.welcomemusic = Me.welcomemusic.Clone
+        temp.welcomemusic = Me.welcomemusic
         temp.drawbg = Me.drawbg
-        temp.BGdraw = CType(Me.BGdraw.Clone, Image)
-        temp.drawhitmusic = Me.drawhitmusic.Clone
+        If Me.BGdraw IsNot Nothing Then temp.BGdraw = CType(Me.BGdraw.Clone, Image)
+        temp.drawhitmusic = Me.drawhitmusic
         temp.drawmaintitle = CType(Me.drawmaintitle.Clone, LabelSetting)
-        temp.drawmusic = Me.drawmusic.Clone
+        temp.drawmusic = Me.drawmusic
         temp.drawprompt = CType(Me.drawprompt.Clone, LabelSetting)
         temp.drawsecondtitle = CType(Me.drawsecondtitle.Clone, LabelSetting)
-        temp.drawwaitmusic = Me.drawwaitmusic.Clone
+        temp.drawwaitmusic = Me.drawwaitmusic
         temp.resultbg = Me.resultbg
-        temp.BGresult = CType(Me.BGresult.Clone, Image)
+        If Me.BGresult IsNot Nothing Then temp.BGresult = CType(Me.BGresult.Clone, Image)
         temp.resultmaintitle = CType(Me.resultmaintitle.Clone, LabelSetting)
         temp.resultsecondtitle = CType(Me.resultsecondtitle.Clone, LabelSetting)
         temp.resultmusic = Me.resultmusic
@@ -130,11 +130,11 @@
     Public Function import() As Boolean
         Try
             Dim filepath As String = Application.StartupPath + "\data\config.ldr"
-            Dim uisource As System.IO.FileStream
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            uisource = New IO.FileStream(filepath, IO.FileMode.Open)
-            Dim uisourcetemp As UISetting = bf.Deserialize(uisource)
-            uisource.Close()
+            Dim uisourcetemp As UISetting
+            Using uisource As New IO.FileStream(filepath, IO.FileMode.Open)
+                uisourcetemp = bf.Deserialize(uisource)
+            End Using
             copy(uisourcetemp)
             Return True
         Catch ex As Exception

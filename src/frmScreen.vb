@@ -247,7 +247,8 @@ Public Class FrmScreen
     ''' <summary>
     ''' Each tick shows a fresh random batch. With hit=True the batch is redrawn once more and
     ''' recorded, so the committed winners are not the last animated frame. Batch size is
-    ''' min(eachcount, countleft), e.g. eachcount 5 with 3 left gives 3.
+    ''' min(eachcount, countleft), e.g. eachcount 5 with 3 left gives 3, and never more than the
+    ''' people still free to win.
     ''' </summary>
     Private Sub actionDraw(Optional ByVal hit As Boolean = False)
         Dim sel As Award = CType(UIMgr.awards.awset.Item(UIMgr.drawcursor), Award)
@@ -268,8 +269,13 @@ Public Class FrmScreen
         total = IIf(beingdr, total, Math.Min(total, 30))
         Dim rnd = New Random()
         Dim i As Integer = 0
-        ' The batch must not need more indices than are still free within total, or a retry loop
-        ' below never ends.
+        ' The batch takes no more indices than are still free within total, or a retry loop below
+        ' would never end.
+        Dim free As Integer = 0
+        For i = 0 To total - 1
+            If UIMgr.repeat Or Not ResultContains(i) Then free += 1
+        Next
+        If drawcout > free Then drawcout = free
         For i = 0 To drawcout - 1
             Dim tmp As Integer = rnd.Next(0, total)
             ' With repeat on, only duplicates inside this batch are rejected. With it off, anyone
@@ -383,7 +389,9 @@ Public Class FrmScreen
             Dim individualPhoto As Image = DrawIndividualPhoto(Photos.Item(CType(drawresult.Item(i), Integer)), width, height, margin)
             Dim topframe As Integer = top + Math.Floor(i / 4) * height
             g.DrawImage(individualPhoto, mframe + (i Mod 4) * width, topframe)
+            individualPhoto.Dispose()
         Next
+        g.Dispose()
         Dim end_point As Integer = Math.Ceiling(drawresult.Count / 4) * height + top
         Return end_point
     End Function
@@ -409,6 +417,7 @@ Public Class FrmScreen
             bound.X = (bm_width - bound.Width) / 2 + margin
         End If
         g.DrawImage(img, bound)
+        g.Dispose()
         Return bm
     End Function
     Private Function ResultListDrawString(ByVal title As String, ByVal canvas As MyImage, ByVal top As Integer, ByVal ft As Font, ByVal clr As Color) As Integer
@@ -434,6 +443,9 @@ Public Class FrmScreen
             End If
 
         Next
+        g.Dispose()
+        brush.Dispose()
+        If canvas.img IsNot Nothing Then canvas.img.Dispose()
         canvas.img = img
     End Sub
 

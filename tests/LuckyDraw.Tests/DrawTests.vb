@@ -32,6 +32,15 @@ Public Class DrawTests
     End Sub
 
     <Fact>
+    Public Sub TrialDrawOfMoreThanAreFreeDrawsOnlyTheFirst30()
+        Dim ui = Settings(40, {40, 40})
+        Dim screen As New Screen(ui, New ArrayList)
+        screen.Press(Keys.Enter, Keys.Enter)
+        Dim winners = CType(ui.awards.awset(0), Award).drawresult.Cast(Of Integer)
+        Assert.Equal(Enumerable.Range(0, 30), winners.OrderBy(Function(w) w))
+    End Sub
+
+    <Fact>
     Public Sub ExtraDrawRefusesANonNumberThenAddsASupplementDrawnNext()
         Dim ui = Settings(40, {2, 1}, {2, 2})
         Dim drawn As Award = ui.awards.awset(1)

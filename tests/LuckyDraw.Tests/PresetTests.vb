@@ -4,6 +4,7 @@ Public Class PresetTests
     <Fact>
     Public Sub PresetNumberMustBeGivenInTheListAndNewToTheAward()
         Dim ui = Settings(5, {1, 1}, {1, 1})
+        CType(ui.awards.awset(0), Award).supplement = True
         Dim sel As New FrmSelNbr(ui)
         sel.Show()
         Dim texts = Answering(Sub()
@@ -19,7 +20,8 @@ Public Class PresetTests
         Assert.StartsWith("请输入内定中奖号码", texts(0))
         Assert.StartsWith("您所输入的内定中奖人员不在中奖人员名单中", texts(1))
         Assert.Equal("不能将同一人重复指定为某一奖项的中奖人！", texts(2))
-        Assert.Equal({"n2"}, CType(ui.awards.awset(0), Award).preset.Cast(Of String))
+        Assert.Null(CType(ui.awards.awset(0), Award).preset)
+        Assert.Equal({"n2"}, CType(ui.awards.awset(1), Award).preset.Cast(Of String))
     End Sub
 
     <Fact>

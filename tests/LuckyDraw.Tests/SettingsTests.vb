@@ -54,7 +54,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub PhotoFolderNumbersEachPhotoByItsFileNameAndDropsUnknownPresets()
+    Public Sub PhotoFolderNumbersEachPhotoByItsFileNameDropsUnknownPresetsAndReportsAMissingFolder()
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(folder)
         Try
@@ -74,6 +74,15 @@ Public Class SettingsTests
             Assert.Equal({"a.jpg", "b.png"}, ui.audiencenumber.Cast(Of String).OrderBy(Function(n) n))
             Assert.Equal(2, photos.Count)
             Assert.Equal({"b.png"}, CType(ui.awards.awset(0), Award).preset.Cast(Of String))
+
+            fm = New FrmMain(ui, photos)
+            fm.Show()
+            fm.txtPhotoFolder.Text = IO.Path.Combine(folder, "gone")
+            Dim texts = Answering(Sub() fm.btnSave.PerformClick())
+            Assert.Single(texts)
+            Assert.StartsWith("照片导入失败", texts(0))
+            Assert.Empty(ui.audiencenumber)
+            Assert.Empty(photos)
         Finally
             IO.Directory.Delete(folder, True)
         End Try
