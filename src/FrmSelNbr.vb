@@ -40,6 +40,10 @@ Public Class FrmSelNbr
             MsgBox("您所输入的内定中奖人员不在中奖人员名单中，请输入内定中奖号码，图片抽奖请输入图片的文件名（含扩展名）！", MsgBoxStyle.Critical, "内定")
             Exit Sub
         End If
+        ' The number is kept as the entrant list spells it, where the photo and the import look it up.
+        For Each nbr As String In Me.UImgr.audiencenumber
+            If StrComp(nbr, tmpNbr, vbTextCompare) = 0 Then tmpNbr = nbr
+        Next
 
         Dim tmpAward As Award = CType(Me.UImgr.awards.awset.Item(Me.awardIndex), Award)
         ' The preset list is created the first time it is needed, so the Add below always has a

@@ -21,7 +21,7 @@ Public Class PresetTests
         Assert.StartsWith("您所输入的内定中奖人员不在中奖人员名单中", texts(1))
         Assert.Equal("不能将同一人重复指定为某一奖项的中奖人！", texts(2))
         Assert.Null(CType(ui.awards.awset(0), Award).preset)
-        Assert.Equal({"n2"}, CType(ui.awards.awset(1), Award).preset.Cast(Of String))
+        Assert.Equal({"N2"}, CType(ui.awards.awset(1), Award).preset.Cast(Of String))
     End Sub
 
     <Fact>
