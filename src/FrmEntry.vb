@@ -34,7 +34,7 @@ Public Class FrmEntry
 
         ' Button state follows drawcursor as FrmMain leaves it; any cursor from 0 to the last
         ' award index means a draw has started.
-        If (UIMgr.drawcursor < UIMgr.awards.awset.Count - 1 And UIMgr.drawcursor >= 0) Or (UIMgr.drawcursor = UIMgr.awards.awset.Count - 1 And UIMgr.drawcursor >= 0) Then
+        If UIMgr.drawcursor >= 0 And UIMgr.drawcursor <= UIMgr.awards.awset.Count - 1 Then
             'draw in progress or complete
             btnDraw.Text = "继续抽奖"
             btnRedraw.Enabled = True

@@ -39,7 +39,7 @@ Public Class FrmSupplement
             Exit Sub
         End If
         Me.awardindex = CInt(Me.cbAward.SelectedValue)
-        Me.awardcount = CInt(Me.txtCount.Text)
+        Me.awardcount = count
         ' The dialog closes, and the caller reads awardindex and awardcount.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
