@@ -176,6 +176,7 @@ Public Class FrmScreen
         UIMgr.drawprompt.drawarea.Size = e.Graphics.MeasureString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont).ToSize
         UIMgr.drawprompt.drawarea.Y = Me.Height - UIMgr.drawprompt.drawarea.Height
         e.Graphics.DrawString(UIMgr.drawprompt.title, UIMgr.drawprompt.titlefont, brush, UIMgr.drawprompt.drawarea.Location)
+        brush.Dispose()
         drawArea.area = New Rectangle(Me.Width / 5, top, Me.Width * 3 / 5, UIMgr.drawprompt.drawarea.Top - top)
         If drawArea.img IsNot Nothing Then
             e.Graphics.DrawImage(drawArea.img, drawArea.area)
@@ -185,7 +186,9 @@ Public Class FrmScreen
     Private Function drawCentred(ByVal g As Graphics, ByVal t As LabelSetting, ByVal y As Integer) As Integer
         t.drawarea.Size = g.MeasureString(t.title, t.titlefont).ToSize
         t.drawarea.Location = New Point((Me.Width - t.drawarea.Width) / 2, y)
-        g.DrawString(t.title, t.titlefont, New System.Drawing.SolidBrush(t.titlecolor), t.drawarea.Location)
+        Using brush As New System.Drawing.SolidBrush(t.titlecolor)
+            g.DrawString(t.title, t.titlefont, brush, t.drawarea.Location)
+        End Using
         Return t.drawarea.Bottom
     End Function
     ''' <summary>
@@ -270,9 +273,10 @@ Public Class FrmScreen
         Dim rnd = New Random()
         Dim i As Integer = 0
         ' The batch takes no more indices than are still free within total, or a retry loop below
-        ' would never end.
+        ' would never end. This runs on every tick, so counting stops once the batch is covered.
         Dim free As Integer = 0
         For i = 0 To total - 1
+            If free = drawcout Then Exit For
             If UIMgr.repeat Or Not ResultContains(i) Then free += 1
         Next
         If drawcout > free Then drawcout = free
