@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class FrmPreset
     Private UImgr As UISetting
-    Public lvCusor As Integer = 0
+    Public lvCursor As Integer = 0
     Public Photos As ArrayList
     Public Sub New(ByVal UImgr As UISetting, ByVal Photos As ArrayList)
         ' 此调用是设计器所必需的。
@@ -15,9 +15,9 @@ Public Class FrmPreset
         InitializeComponent()
         ' DisplayData must follow InitializeComponent because it fills lvPreset.
         DisplayData()
-        lvCusor = 0
+        lvCursor = 0
         If lvPreset.Items.Count > 0 Then
-            lvPreset.Items(lvCusor).Selected = True
+            lvPreset.Items(lvCursor).Selected = True
         End If
         ' 在 InitializeComponent() 调用之后添加任何初始化。
 
@@ -46,10 +46,10 @@ Public Class FrmPreset
             If lvPreset.Items.Count > 0 Then
                 ' Keeps the cursor on the last row after the list shrinks, e.g. 3 rows with cursor
                 ' 2 become 2 rows with cursor 1.
-                If lvCusor >= lvPreset.Items.Count Then
-                    lvCusor = lvPreset.Items.Count - 1
+                If lvCursor >= lvPreset.Items.Count Then
+                    lvCursor = lvPreset.Items.Count - 1
                 End If
-                lvPreset.Items(lvCusor).Selected = True
+                lvPreset.Items(lvCursor).Selected = True
             Else
                 pbPhoto.Image = Nothing
             End If
@@ -64,8 +64,8 @@ Public Class FrmPreset
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DisplayData()
             Dim awardIndex As String = CStr(frm.awardIndex)
-            lvCusor = findIndex(awardIndex, frm.selNbr)
-            lvPreset.Items(lvCusor).Selected = True
+            lvCursor = findIndex(awardIndex, frm.selNbr)
+            lvPreset.Items(lvCursor).Selected = True
         End If
     End Sub
 

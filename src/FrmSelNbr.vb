@@ -65,15 +65,15 @@ Public Class FrmSelNbr
     ''' Tabs are removed everywhere in the text, not only at the ends: "12&lt;tab&gt;3" becomes
     ''' "123".
     ''' </summary>
-    Private Function myTrim(ByVal src As String)
+    Private Function myTrim(ByVal src As String) As String
         src = src.Replace(vbTab, "")
         src = Trim(src)
         Return src
     End Function
 #Region "ArrayContains"
-    Private Function ArrayContains(ByVal tmpAward As ArrayList, ByVal val As String) As Boolean
+    Private Function ArrayContains(ByVal list As ArrayList, ByVal val As String) As Boolean
         Dim tmpValue As String
-        For Each tmpValue In tmpAward
+        For Each tmpValue In list
             If StrComp(tmpValue, val, vbTextCompare) = 0 Then
                 Return True
             End If

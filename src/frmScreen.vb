@@ -74,7 +74,7 @@ Public Class FrmScreen
             tmrDraw.Stop()
         End If
         ' Extra draws can only be added while no draw animation is running. The copy is appended
-        ' with its own count, so updateCusor selects it next.
+        ' with its own count, so updateCursor selects it next.
         If e.KeyCode = Keys.F4 Then
             If Not drawStatus Then
                 Dim frmSupp As New FrmSupplement(UIMgr)
@@ -87,7 +87,7 @@ Public Class FrmScreen
                     newAward.total = frmSupp.awardcount
                     newAward.countleft = newAward.total
                     UIMgr.awards.awset.Add(newAward)
-                    updateCusor()
+                    updateCursor()
                     pixDrawBG.Refresh()
                 End If
             End If
@@ -105,7 +105,7 @@ Public Class FrmScreen
             panelDraw.Visible = True
             panelResult.Visible = False
         End If
-        updateCusor()
+        updateCursor()
 
     End Sub
     ''' <summary>
@@ -137,7 +137,7 @@ Public Class FrmScreen
                 musicPlayer.SoundLocation = UIMgr.drawmusic
                 musicPlayer.PlayLooping()
             Else
-                updateCusor()
+                updateCursor()
                 pixDrawBG.Refresh()
                 drawArea.img = Nothing
                 pixDrawBG.Invalidate(drawArea.area)
@@ -197,7 +197,7 @@ Public Class FrmScreen
     ''' the cursor lands on 0 whatever its count. An empty award list leaves -1, which KeyDown
     ''' checks before drawing. Example: countleft [2,0,3,0,0] gives cursor 2.
     ''' </summary>
-    Private Sub updateCusor()
+    Private Sub updateCursor()
         Dim i As Integer = UIMgr.awards.awset.Count - 1
         While (i > 0)
             Dim sel As Award = CType(UIMgr.awards.awset.Item(i), Award)
@@ -255,11 +255,11 @@ Public Class FrmScreen
     ''' </summary>
     Private Sub actionDraw(Optional ByVal hit As Boolean = False)
         Dim sel As Award = CType(UIMgr.awards.awset.Item(UIMgr.drawcursor), Award)
-        Dim drawcout As Integer
+        Dim drawcount As Integer
         If (sel.eachcount >= sel.countleft) Then
-            drawcout = sel.countleft
+            drawcount = sel.countleft
         Else
-            drawcout = sel.eachcount
+            drawcount = sel.eachcount
         End If
         Dim tmpsel As New ArrayList
         Dim total As Integer
@@ -276,11 +276,11 @@ Public Class FrmScreen
         ' would never end. This runs on every tick, so counting stops once the batch is covered.
         Dim free As Integer = 0
         For i = 0 To total - 1
-            If free = drawcout Then Exit For
+            If free = drawcount Then Exit For
             If UIMgr.repeat Or Not ResultContains(i) Then free += 1
         Next
-        If drawcout > free Then drawcout = free
-        For i = 0 To drawcout - 1
+        If drawcount > free Then drawcount = free
+        For i = 0 To drawcount - 1
             Dim tmp As Integer = rnd.Next(0, total)
             ' With repeat on, only duplicates inside this batch are rejected. With it off, anyone
             ' already recorded for any award is rejected as well.
@@ -487,20 +487,20 @@ Public Class FrmScreen
     ''' canvas.Height / count.
     ''' </summary>
     Public Function centerTarget(ByVal i As Integer, ByVal total As Integer, ByVal tmpsel As ArrayList, ByVal canvas As Rectangle, g As Graphics) As Rectangle
-        Dim resault As Rectangle
+        Dim result As Rectangle
         If UIMgr.drawmode Then
-            Dim catcol As Integer = Math.Ceiling(total / 2)
-            Dim catrow As Integer = IIf(total >= 2, 2, 1)
+            Dim rowCount As Integer = Math.Ceiling(total / 2)
+            Dim colCount As Integer = IIf(total >= 2, 2, 1)
             Dim targetC As Integer = IIf(i Mod 2 = 1, 0, 1)
             Dim targetR As Integer = Math.Ceiling(i / 2) - 1
-            Dim indivudual_W As Integer = canvas.Width / catrow
-            Dim indivudual_H As Integer = canvas.Height / catcol
+            Dim individual_W As Integer = canvas.Width / colCount
+            Dim individual_H As Integer = canvas.Height / rowCount
             Dim padding As Integer = 5
             Dim target As Rectangle
             If (i = 3) And (total = 3) Then
-                target = New Rectangle(targetC * indivudual_W + padding, targetR * indivudual_H + padding, canvas.Width - padding, indivudual_H - padding)
+                target = New Rectangle(targetC * individual_W + padding, targetR * individual_H + padding, canvas.Width - padding, individual_H - padding)
             Else
-                target = New Rectangle(targetC * indivudual_W + padding, targetR * indivudual_H + padding, indivudual_W - padding, indivudual_H - padding)
+                target = New Rectangle(targetC * individual_W + padding, targetR * individual_H + padding, individual_W - padding, individual_H - padding)
             End If
             Dim img As Image = Photos(tmpsel(i - 1))
             Dim tshow As Rectangle
@@ -515,7 +515,7 @@ Public Class FrmScreen
                 tshow.X = target.X + (target.Width - tshow.Width) / 2
                 tshow.Y = target.Y + (target.Height - tshow.Height) / 2
             End If
-            resault = tshow
+            result = tshow
         Else
             Dim total_row As Integer = tmpsel.Count
             Dim label_width As Integer = canvas.Width
@@ -528,9 +528,9 @@ Public Class FrmScreen
             target.Size = txtsize
             target.Location = str_loc
             target.Y += (label_height) * (i - 1)
-            resault = target
+            result = target
         End If
-        Return resault
+        Return result
     End Function
     Public Function ResultContains(ByVal sel As Integer) As Boolean
         For i = 0 To UIMgr.awards.awset.Count - 1
