@@ -80,7 +80,7 @@ Public Class FrmEntry
     End Sub
 
     Private Sub StartDraw(Optional ByVal Cover As Boolean = False)
-        Dim drawscreen As New FrmScreen(UIMgr, audiencephotos, Cover, beingdraw)
+        Dim drawscreen As FrmScreen
         If Cover = False Then
             drawscreen = New FrmScreen(UIMgr, audiencephotos, False, beingdraw)
         Else

@@ -28,8 +28,6 @@ Public Class FrmPreset
     End Sub
 
     Private Sub FrmPreset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If UImgr.drawmode = False Then
-        End If
     End Sub
 
     Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click

@@ -20,7 +20,6 @@ Public Class FrmProgress
     Private Sub bwImportphoto_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwImportphoto.DoWork
         Dim filenames As String() = System.IO.Directory.GetFiles(photofolder)
         Dim i, j, k As Integer
-        j = 0
         If UImgr.audiencenumber IsNot Nothing Then
             ' Cleared so each number keeps the same index as its image in photoList.
             UImgr.audiencenumber.Clear()
@@ -32,7 +31,6 @@ Public Class FrmProgress
                 ' The file name with its extension is the participant number, e.g. "C:\p\1001.jpg"
                 ' gives "1001.jpg".
                 UImgr.audiencenumber.Add(filenames(i).Substring(k + 1))
-                j += 1
             End If
             ' Progress is taken before the file counts, so 4 files report 0, 25, 50, 75. An empty
             ' folder reports nothing.

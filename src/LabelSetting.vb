@@ -7,10 +7,9 @@ Public Class LabelSetting
     Public titlecolor As Color
     Public drawarea As Rectangle
     Public Function Clone() As Object Implements System.ICloneable.Clone
-        Dim res As New LabelSetting
         ' This is a shallow copy: the clone shares the same Font, while Point, Color and Rectangle
         ' are copied by value.
-        res = CType(Me.MemberwiseClone(), LabelSetting)
+        Dim res As LabelSetting = CType(Me.MemberwiseClone(), LabelSetting)
 
         res.title = Me.title
         res.titlefont = Me.titlefont

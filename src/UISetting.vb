@@ -81,8 +81,7 @@
 
     Public Function Clone() As Object Implements System.ICloneable.Clone
         '资源始终不改变，仅对系统配置及奖项设置进行深拷贝
-        Dim temp As New UISetting
-        temp = Me.MemberwiseClone()
+        Dim temp As UISetting = Me.MemberwiseClone()
         temp.welcomebg = Me.welcomebg
         If Me.BGwelcome IsNot Nothing Then temp.BGwelcome = CType(Me.BGwelcome.Clone, Image)
         temp.welcomemaintitle = CType(Me.welcomemaintitle.Clone, LabelSetting)

@@ -301,8 +301,7 @@ Public Class FrmScreen
                 sel.drawresult = New ArrayList
             End If
             For i = 0 To tmpsel.Count - 1
-                Dim sel_val As Integer = tmpsel.Item(i)
-                sel.drawresult.Add(sel_val)
+                sel.drawresult.Add(tmpsel.Item(i))
             Next
         End If
 
@@ -461,9 +460,8 @@ Public Class FrmScreen
         Dim res As String
         If len > 0 Then
             Dim mask As String = ""
-            Dim i As Integer = 1
-            Dim total As Integer = len
-            For i = 1 To total
+            Dim i As Integer
+            For i = 1 To len
                 mask += "X"
             Next
             If UIMgr.hideEnd < Src.Length Then
@@ -520,7 +518,6 @@ Public Class FrmScreen
             Dim total_row As Integer = tmpsel.Count
             Dim label_width As Integer = canvas.Width
             Dim label_height As Integer = canvas.Height / total_row
-            Dim brush As Brush = New SolidBrush(UIMgr.textStyle.titlecolor)
             Dim txtsize As Size = g.MeasureString(UIMgr.audiencenumber.Item(tmpsel.Item(i - 1)), UIMgr.textStyle.titlefont).ToSize
             Dim str_loc As Point
             str_loc = New Point((label_width - txtsize.Width) / 2, (label_height - txtsize.Height) / 2)
