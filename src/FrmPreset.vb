@@ -58,6 +58,10 @@ Public Class FrmPreset
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        If UImgr.awards.awset.Count = 0 Then
+            MsgBox("请先设置并保存奖项！", MsgBoxStyle.Critical, "内定")
+            Exit Sub
+        End If
         Dim frm As FrmSelNbr = New FrmSelNbr(UImgr)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             DisplayData()

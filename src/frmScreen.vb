@@ -90,6 +90,7 @@ Public Class FrmScreen
                     updateCursor()
                     pixDrawBG.Refresh()
                 End If
+                frmSupp.Dispose()
             End If
 
         End If
